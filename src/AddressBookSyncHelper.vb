@@ -10,7 +10,7 @@ Public Class AddressBookSyncHelper
 
     Public ReadOnly Property Enable() As Boolean
         Get
-
+            Return m_enable
         End Get
     End Property
 
@@ -29,7 +29,7 @@ Public Class AddressBookSyncHelper
             End If
 
             If Not (outlookNamespace Is Nothing) Then
-                contactFolders = outlookNamespace.GetDefaultFolder(OlDefaultFolders.olFolderContacts)
+                contactFolders = outlookNamespace.GetDefaultFolder(CalendarSyncHelper.OlDefaultFolders.olFolderContacts)
             Else
                 m_enable = False
                 Exit Sub

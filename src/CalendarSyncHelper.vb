@@ -58,7 +58,7 @@ Public Class CalendarSyncHelper
 
     Public ReadOnly Property Enable
         Get
-
+            Return m_enable
         End Get
     End Property
 

@@ -5,21 +5,30 @@ Public Class CompletedEventArgs
     Inherits System.EventArgs
 
     Private m_cancel As Boolean
-    Public WriteOnly Property Cancel() As Boolean
+    Public Property Cancel() As Boolean
+        Get
+            Return m_cancel
+        End Get
         Set(ByVal value As Boolean)
             m_cancel = value
         End Set
     End Property
 
     Private m_lastErr As Exception
-    Public WriteOnly Property LastErr() As Exception
+    Public Property LastErr() As Exception
+        Get
+            Return m_lastErr
+        End Get
         Set(ByVal value As Exception)
             m_lastErr = value
         End Set
     End Property
 
     Private m_text As String
-    Public WriteOnly Property Text() As String
+    Public Property Text() As String
+        Get
+            Return m_text
+        End Get
         Set(ByVal value As String)
             m_text = value
         End Set

@@ -14,25 +14,37 @@ Public Class DataConflictEventArgs
     Private m_handleType As ConflictHandleType = ConflictHandleType.SkipOne
     Private m_doNotBother As Boolean = False
 
-    Public WriteOnly Property SrcData() As ContactPerson
+    Public Property SrcData() As ContactPerson
+        Get
+            Return m_srcData
+        End Get
         Set(ByVal value As ContactPerson)
             m_srcData = value
         End Set
     End Property
 
-    Public WriteOnly Property TagData() As ContactPerson
+    Public Property TagData() As ContactPerson
+        Get
+            Return m_tagData
+        End Get
         Set(ByVal value As ContactPerson)
             m_tagData = value
         End Set
     End Property
 
-    Public WriteOnly Property HandleType() As ConflictHandleType
+    Public Property HandleType() As ConflictHandleType
+        Get
+            Return m_handleType
+        End Get
         Set(ByVal value As ConflictHandleType)
             m_handleType = value
         End Set
     End Property
 
-    Public WriteOnly Property DoNotBother() As Boolean
+    Public Property DoNotBother() As Boolean
+        Get
+            Return m_doNotBother
+        End Get
         Set(ByVal value As Boolean)
             m_doNotBother = value
         End Set

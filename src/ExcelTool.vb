@@ -12,4 +12,17 @@ Partial Public Class ExcelTool
     Private xlSheet As Object = Nothing
     Protected disposed As Boolean = False
 
+    ''' <summary>
+    ''' Quits Excel if it was started and lets go of the objects held.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not disposed Then
+            If xlApp IsNot Nothing Then xlApp.Quit()
+            xlSheet = Nothing
+            xlBooks = Nothing
+            xlApp = Nothing
+            disposed = True
+        End If
+    End Sub
+
 End Class

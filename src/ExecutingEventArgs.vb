@@ -5,15 +5,21 @@ Public Class ExecutingEventArgs
     Inherits System.EventArgs
 
     Private total_task As Int64
-    Friend WriteOnly Property Total() As Int64
-        Set(ByVal value As Int64)
+    Public Property Total() As Int64
+        Get
+            Return total_task
+        End Get
+        Friend Set(ByVal value As Int64)
             total_task = value
         End Set
     End Property
 
     Private current_task As Int64
-    Friend WriteOnly Property Current() As Int64
-        Set(ByVal value As Int64)
+    Public Property Current() As Int64
+        Get
+            Return current_task
+        End Get
+        Friend Set(ByVal value As Int64)
             current_task = value
         End Set
     End Property
@@ -22,7 +28,7 @@ Public Class ExecutingEventArgs
 
     Public ReadOnly Property TimeLapsed() As Int32
         Get
-
+            Return Environment.TickCount - startTime
         End Get
     End Property
 
@@ -38,6 +44,7 @@ Public Class ExecutingEventArgs
         MyBase.New()
         Me.total_task = total_task
         Me.current_task = current_task
+        startTime = Environment.TickCount
     End Sub
 
 End Class

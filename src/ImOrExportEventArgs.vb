@@ -6,28 +6,40 @@ Public Class ImOrExportEventArgs
     Inherits System.EventArgs
 
     Private m_current As Integer = 0
-    Public WriteOnly Property Current() As Integer
+    Public Property Current() As Integer
+        Get
+            Return m_current
+        End Get
         Set(ByVal value As Integer)
             m_current = value
         End Set
     End Property
 
     Private m_total As Integer = 0
-    Public WriteOnly Property Total() As Integer
+    Public Property Total() As Integer
+        Get
+            Return m_total
+        End Get
         Set(ByVal value As Integer)
             m_total = value
         End Set
     End Property
 
     Private m_stateText As String = String.Empty
-    Public WriteOnly Property StateText() As String
+    Public Property StateText() As String
+        Get
+            Return m_stateText
+        End Get
         Set(ByVal value As String)
             m_stateText = value
         End Set
     End Property
 
     Private m_cancel As Boolean = False
-    Public WriteOnly Property Cancel() As Boolean
+    Public Property Cancel() As Boolean
+        Get
+            Return m_cancel
+        End Get
         Set(ByVal value As Boolean)
             m_cancel = value
         End Set

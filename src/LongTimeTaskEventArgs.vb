@@ -8,13 +8,14 @@ Public Class LongTimeTaskEventArgs
 
     Public ReadOnly Property TimeLapsed() As Int32
         Get
-
+            Return Environment.TickCount - startTime
         End Get
     End Property
 
 
     Public Sub New()
         MyBase.New()
+        startTime = Environment.TickCount
     End Sub
 
 End Class

@@ -11,35 +11,50 @@ Public Class OutlookCalendarEventEntity
     ''' ID defaults to 1, as in OutlookCalendarEntity.
     ''' </summary>
     Private rowid As Integer = 1
-    Public WriteOnly Property ID() As Integer
+    Public Property ID() As Integer
+        Get
+            Return rowid
+        End Get
         Set(ByVal value As Integer)
             rowid = value
         End Set
     End Property
 
     Private m_calendarID As Integer
-    Public WriteOnly Property CalendarID() As Integer
+    Public Property CalendarID() As Integer
+        Get
+            Return m_calendarID
+        End Get
         Set(ByVal value As Integer)
             m_calendarID = value
         End Set
     End Property
 
     Private m_instanceID As Integer
-    Public WriteOnly Property InstanceID() As Integer
+    Public Property InstanceID() As Integer
+        Get
+            Return m_instanceID
+        End Get
         Set(value As Integer)
             m_instanceID = value
         End Set
     End Property
 
     Private m_start As DateTime
-    Public WriteOnly Property Start() As DateTime
+    Public Property Start() As DateTime
+        Get
+            Return m_start
+        End Get
         Set(value As DateTime)
             m_start = value
         End Set
     End Property
 
     Private m_end As DateTime
-    Public WriteOnly Property [End]() As DateTime
+    Public Property [End]() As DateTime
+        Get
+            Return m_end
+        End Get
         Set(value As DateTime)
             m_end = value
         End Set
@@ -49,21 +64,30 @@ Public Class OutlookCalendarEventEntity
     ''' The public Name maps to the summary field.
     ''' </summary>
     Private summary As String
-    Public WriteOnly Property Name() As String
+    Public Property Name() As String
+        Get
+            Return summary
+        End Get
         Set(ByVal value As String)
             summary = value
         End Set
     End Property
 
     Private m_location As String
-    Public WriteOnly Property Location() As String
+    Public Property Location() As String
+        Get
+            Return m_location
+        End Get
         Set(ByVal value As String)
             m_location = value
         End Set
     End Property
 
     Private m_description As String
-    Public WriteOnly Property Description() As String
+    Public Property Description() As String
+        Get
+            Return m_description
+        End Get
         Set(ByVal value As String)
             m_description = value
         End Set
@@ -74,35 +98,50 @@ Public Class OutlookCalendarEventEntity
     ''' name is public.
     ''' </summary>
     Private eventdtstart As Date
-    Public WriteOnly Property Eventdrstart() As Date
+    Public Property Eventdrstart() As Date
+        Get
+            Return eventdtstart
+        End Get
         Set(ByVal value As Date)
             eventdtstart = value
         End Set
     End Property
 
     Private m_eventdtend As Date
-    Public WriteOnly Property Eventdtend() As Date
+    Public Property Eventdtend() As Date
+        Get
+            Return m_eventdtend
+        End Get
         Set(ByVal value As Date)
             m_eventdtend = value
         End Set
     End Property
 
     Private sync_id As String
-    Public WriteOnly Property SyncID() As String
+    Public Property SyncID() As String
+        Get
+            Return sync_id
+        End Get
         Set(ByVal value As String)
             sync_id = value
         End Set
     End Property
 
     Private m_originalEvent As String
-    Public WriteOnly Property OriginalEvent() As String
+    Public Property OriginalEvent() As String
+        Get
+            Return m_originalEvent
+        End Get
         Set(ByVal value As String)
             m_originalEvent = value
         End Set
     End Property
 
     Private m_duration As String
-    Public WriteOnly Property Duration() As String
+    Public Property Duration() As String
+        Get
+            Return m_duration
+        End Get
         Set(ByVal value As String)
             m_duration = value
         End Set
@@ -112,21 +151,30 @@ Public Class OutlookCalendarEventEntity
     ''' The time zone text is "GMT" until set.
     ''' </summary>
     Private m_timeZone As String = "GMT"
-    Public WriteOnly Property TimeZone() As String
+    Public Property TimeZone() As String
+        Get
+            Return m_timeZone
+        End Get
         Set(value As String)
             m_timeZone = value
         End Set
     End Property
 
     Private all_day As Boolean = False
-    Public WriteOnly Property IsAllDay() As Boolean
+    Public Property IsAllDay() As Boolean
+        Get
+            Return all_day
+        End Get
         Set(ByVal value As Boolean)
             all_day = value
         End Set
     End Property
 
     Private m_repeatType As OutlookRepeatTypes
-    Public WriteOnly Property RepeatType() As OutlookRepeatTypes
+    Public Property RepeatType() As OutlookRepeatTypes
+        Get
+            Return m_repeatType
+        End Get
         Set(value As OutlookRepeatTypes)
             m_repeatType = value
         End Set
@@ -137,14 +185,20 @@ Public Class OutlookCalendarEventEntity
     ''' independently.
     ''' </summary>
     Private m_repeatForever As Boolean = False
-    Public WriteOnly Property RepeatForever() As Boolean
+    Public Property RepeatForever() As Boolean
+        Get
+            Return m_repeatForever
+        End Get
         Set(value As Boolean)
             m_repeatForever = value
         End Set
     End Property
 
     Private m_endRepeatDate As DateTime
-    Public WriteOnly Property EndRepeatDate() As DateTime
+    Public Property EndRepeatDate() As DateTime
+        Get
+            Return m_endRepeatDate
+        End Get
         Set(value As DateTime)
             m_endRepeatDate = value
         End Set
@@ -154,35 +208,50 @@ Public Class OutlookCalendarEventEntity
     ''' WeekStart defaults to 1 and RepeatCount to 0.
     ''' </summary>
     Private m_weekStart As Integer = 1
-    Public WriteOnly Property WeekStart() As Integer
+    Public Property WeekStart() As Integer
+        Get
+            Return m_weekStart
+        End Get
         Set(value As Integer)
             m_weekStart = value
         End Set
     End Property
 
     Private m_repeatCount As Integer = 0
-    Public WriteOnly Property RepeatCount() As Integer
+    Public Property RepeatCount() As Integer
+        Get
+            Return m_repeatCount
+        End Get
         Set(value As Integer)
             m_repeatCount = value
         End Set
     End Property
 
     Private m_specifier As String
-    Public WriteOnly Property Specifier() As String
+    Public Property Specifier() As String
+        Get
+            Return m_specifier
+        End Get
         Set(value As String)
             m_specifier = value
         End Set
     End Property
 
     Private m_by_month_months As Integer = 0
-    Public WriteOnly Property By_month_months() As Integer
+    Public Property By_month_months() As Integer
+        Get
+            Return m_by_month_months
+        End Get
         Set(value As Integer)
             m_by_month_months = value
         End Set
     End Property
 
     Private m_alert As Boolean = False
-    Public WriteOnly Property Alert() As Boolean
+    Public Property Alert() As Boolean
+        Get
+            Return m_alert
+        End Get
         Set(value As Boolean)
             m_alert = value
         End Set
@@ -192,21 +261,30 @@ Public Class OutlookCalendarEventEntity
     ''' Both alert offsets default to -1, which keeps the unset state distinct from an offset of 0.
     ''' </summary>
     Private m_alertBefore As Integer = -1
-    Public WriteOnly Property AlertBefore() As Integer
+    Public Property AlertBefore() As Integer
+        Get
+            Return m_alertBefore
+        End Get
         Set(value As Integer)
             m_alertBefore = value
         End Set
     End Property
 
     Private m_reAlertBefore As Integer = -1
-    Public WriteOnly Property ReAlertBefore() As Integer
+    Public Property ReAlertBefore() As Integer
+        Get
+            Return m_reAlertBefore
+        End Get
         Set(value As Integer)
             m_reAlertBefore = value
         End Set
     End Property
 
     Private m_eventStatus As Integer
-    Public WriteOnly Property EventStatus() As Integer
+    Public Property EventStatus() As Integer
+        Get
+            Return m_eventStatus
+        End Get
         Set(value As Integer)
             m_eventStatus = value
         End Set
@@ -217,7 +295,10 @@ Public Class OutlookCalendarEventEntity
     ''' DateTime; nothing in this class converts between the two forms.
     ''' </summary>
     Private m_alarmTime As Long
-    Public WriteOnly Property AlarmTime() As Long
+    Public Property AlarmTime() As Long
+        Get
+            Return m_alarmTime
+        End Get
         Set(ByVal value As Long)
             m_alarmTime = value
         End Set
@@ -227,14 +308,20 @@ Public Class OutlookCalendarEventEntity
     ''' Defaults to 0, as does OrigStartDate.
     ''' </summary>
     Private orig_event_id As Integer = 0
-    Public WriteOnly Property OrigEventID() As Integer
+    Public Property OrigEventID() As Integer
+        Get
+            Return orig_event_id
+        End Get
         Set(ByVal value As Integer)
             orig_event_id = value
         End Set
     End Property
 
     Private orig_start_date As Long = 0
-    Public WriteOnly Property OrigStartDate() As Long
+    Public Property OrigStartDate() As Long
+        Get
+            Return orig_start_date
+        End Get
         Set(ByVal value As Long)
             orig_start_date = value
         End Set
@@ -242,14 +329,20 @@ Public Class OutlookCalendarEventEntity
 
 
     Private m_originalInstanceTime As Long
-    Public WriteOnly Property OriginalInstanceTime() As Long
+    Public Property OriginalInstanceTime() As Long
+        Get
+            Return m_originalInstanceTime
+        End Get
         Set(value As Long)
             m_originalInstanceTime = value
         End Set
     End Property
 
     Private m_lastDate As Long
-    Public WriteOnly Property LastDate() As Long
+    Public Property LastDate() As Long
+        Get
+            Return m_lastDate
+        End Get
         Set(value As Long)
             m_lastDate = value
         End Set
@@ -259,14 +352,20 @@ Public Class OutlookCalendarEventEntity
     ''' InstaceBegin and InstaceEnd are public names as spelled.
     ''' </summary>
     Private m_instaceBegin As DateTime
-    Public WriteOnly Property InstaceBegin() As DateTime
+    Public Property InstaceBegin() As DateTime
+        Get
+            Return m_instaceBegin
+        End Get
         Set(value As DateTime)
             m_instaceBegin = value
         End Set
     End Property
 
     Private m_instaceEnd As DateTime
-    Public WriteOnly Property InstaceEnd() As DateTime
+    Public Property InstaceEnd() As DateTime
+        Get
+            Return m_instaceEnd
+        End Get
         Set(value As DateTime)
             m_instaceEnd = value
         End Set
@@ -277,28 +376,40 @@ Public Class OutlookCalendarEventEntity
     ''' holds none of them as Nothing unless a setter passes Nothing.
     ''' </summary>
     Private m_reminders As New List(Of OutlookReminders)
-    Public WriteOnly Property Reminders() As List(Of OutlookReminders)
+    Public Property Reminders() As List(Of OutlookReminders)
+        Get
+            Return m_reminders
+        End Get
         Set(ByVal value As List(Of OutlookReminders))
             m_reminders = value
         End Set
     End Property
 
     Private repeatRlue As New OutlookRepeatRlue
-    Public WriteOnly Property RepeatObj() As OutlookRepeatRlue
+    Public Property RepeatObj() As OutlookRepeatRlue
+        Get
+            Return repeatRlue
+        End Get
         Set(value As OutlookRepeatRlue)
             repeatRlue = value
         End Set
     End Property
 
     Private m_startSecond As Integer
-    Public WriteOnly Property StartSecond() As Integer
+    Public Property StartSecond() As Integer
+        Get
+            Return m_startSecond
+        End Get
         Set(value As Integer)
             m_startSecond = value
         End Set
     End Property
 
     Private m_endSecond As Integer
-    Public WriteOnly Property EndSecond() As Integer
+    Public Property EndSecond() As Integer
+        Get
+            Return m_endSecond
+        End Get
         Set(value As Integer)
             m_endSecond = value
         End Set
@@ -309,14 +420,20 @@ Public Class OutlookCalendarEventEntity
     ''' one event also serializes every event it holds.
     ''' </summary>
     Private cancelEventList As New List(Of OutlookCalendarEventEntity)
-    Public WriteOnly Property CancelEvents() As List(Of OutlookCalendarEventEntity)
+    Public Property CancelEvents() As List(Of OutlookCalendarEventEntity)
+        Get
+            Return cancelEventList
+        End Get
         Set(ByVal value As List(Of OutlookCalendarEventEntity))
             cancelEventList = value
         End Set
     End Property
 
     Private m_updateSimples As New List(Of OutlookCalendarEventEntity)
-    Public WriteOnly Property UpdateSimples() As List(Of OutlookCalendarEventEntity)
+    Public Property UpdateSimples() As List(Of OutlookCalendarEventEntity)
+        Get
+            Return m_updateSimples
+        End Get
         Set(value As List(Of OutlookCalendarEventEntity))
             m_updateSimples = value
         End Set
@@ -326,7 +443,10 @@ Public Class OutlookCalendarEventEntity
     ''' Defaults to False.
     ''' </summary>
     Private _hasChange As Boolean
-    Public WriteOnly Property Haschange() As Boolean
+    Public Property Haschange() As Boolean
+        Get
+            Return _hasChange
+        End Get
         Set(value As Boolean)
             _hasChange = value
         End Set

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' A Structure, so assigning or passing it copies all eight flags.
 ''' </summary>
+<Serializable()> _
 Public Structure OutlookDays
     Public Sunday As Boolean
     Public Monday As Boolean

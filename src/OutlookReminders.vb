@@ -30,28 +30,40 @@ Public Class OutlookReminders
     End Sub
 
     Private m_eventId As Integer
-    Public WriteOnly Property EventId() As Integer
+    Public Property EventId() As Integer
+        Get
+            Return m_eventId
+        End Get
         Set(ByVal value As Integer)
             m_eventId = value
         End Set
     End Property
 
     Private m_minutes As Integer
-    Public WriteOnly Property Minutes() As Integer
+    Public Property Minutes() As Integer
+        Get
+            Return m_minutes
+        End Get
         Set(ByVal value As Integer)
             m_minutes = value
         End Set
     End Property
 
     Private m_method As Integer = 1
-    Public WriteOnly Property Method() As Integer
+    Public Property Method() As Integer
+        Get
+            Return m_method
+        End Get
         Set(ByVal value As Integer)
             m_method = value
         End Set
     End Property
 
     Private m_id As Integer
-    Public WriteOnly Property ID() As Integer
+    Public Property ID() As Integer
+        Get
+            Return m_id
+        End Get
         Set(value As Integer)
             m_id = value
         End Set

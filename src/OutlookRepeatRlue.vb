@@ -26,49 +26,73 @@ Public Class OutlookRepeatRlue
     ''' </summary>
     Private m_strByDay As String
 
-    Public WriteOnly Property Frequency() As String
+    Public Property Frequency() As String
+        Get
+            Return frem
+        End Get
         Set(ByVal value As String)
             frem = value
         End Set
     End Property
 
-    Public WriteOnly Property WeekStart() As String
+    Public Property WeekStart() As String
+        Get
+            Return wkst
+        End Get
         Set(ByVal value As String)
             wkst = value
         End Set
     End Property
 
-    Public WriteOnly Property Until() As String
+    Public Property Until() As String
+        Get
+            Return m_until
+        End Get
         Set(value As String)
             m_until = value
         End Set
     End Property
 
-    Public WriteOnly Property RepeatEnd() As DateTime
+    Public Property RepeatEnd() As DateTime
+        Get
+            Return m_repeatEnd
+        End Get
         Set(value As DateTime)
             m_repeatEnd = value
         End Set
     End Property
 
-    Public WriteOnly Property Interval() As Integer
+    Public Property Interval() As Integer
+        Get
+            Return m_interval
+        End Get
         Set(value As Integer)
             m_interval = value
         End Set
     End Property
 
-    Public WriteOnly Property ByDays() As OutlookDays
+    Public Property ByDays() As OutlookDays
+        Get
+            Return m_byDays
+        End Get
         Set(value As OutlookDays)
             m_byDays = value
         End Set
     End Property
 
-    Public WriteOnly Property StrByDay() As String
+    Public Property StrByDay() As String
+        Get
+            Return m_strByDay
+        End Get
         Set(ByVal value As String)
             m_strByDay = value
         End Set
     End Property
 
-    Public WriteOnly Property ByMonthday() As Integer
+    Public Property ByMonthday() As Integer
+        Get
+            Return m_byMonthday
+        End Get
         Set(value As Integer)
             m_byMonthday = value
         End Set

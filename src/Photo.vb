@@ -14,7 +14,10 @@ Public Class Photo
     ''' THUMBNAIL unless a format is set.
     ''' </summary>
     Private m_format As PhotoFormats = PhotoFormats.THUMBNAIL
-    Public WriteOnly Property Format() As PhotoFormats
+    Public Property Format() As PhotoFormats
+        Get
+            Return m_format
+        End Get
         Set(ByVal value As PhotoFormats)
             m_format = value
         End Set
@@ -25,28 +28,40 @@ Public Class Photo
     ''' against the image size.
     ''' </summary>
     Private inner_x As Integer = 0
-    Public WriteOnly Property InnerX() As Integer
+    Public Property InnerX() As Integer
+        Get
+            Return inner_x
+        End Get
         Set(ByVal value As Integer)
             inner_x = value
         End Set
     End Property
 
     Private inner_y As Integer = 0
-    Public WriteOnly Property InnerY() As Integer
+    Public Property InnerY() As Integer
+        Get
+            Return inner_y
+        End Get
         Set(ByVal value As Integer)
             inner_y = value
         End Set
     End Property
 
     Private inner_width As Integer = 0
-    Public WriteOnly Property InnerWidth() As Integer
+    Public Property InnerWidth() As Integer
+        Get
+            Return inner_width
+        End Get
         Set(ByVal value As Integer)
             inner_width = value
         End Set
     End Property
 
     Private inner_height As Integer = 0
-    Public WriteOnly Property InnerHeight() As Integer
+    Public Property InnerHeight() As Integer
+        Get
+            Return inner_height
+        End Get
         Set(ByVal value As Integer)
             inner_height = value
         End Set
@@ -56,7 +71,10 @@ Public Class Photo
     ''' Holds the given Image reference and stays Nothing when no picture is assigned.
     ''' </summary>
     Private m_data As Image = Nothing
-    Public WriteOnly Property Data() As Image
+    Public Property Data() As Image
+        Get
+            Return m_data
+        End Get
         Set(ByVal value As Image)
             m_data = value
         End Set

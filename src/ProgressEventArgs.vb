@@ -6,7 +6,10 @@ Public Class ProgressEventArgs
 
     Private cancelex As Boolean
 
-    Public WriteOnly Property Cancel() As Boolean
+    Public Property Cancel() As Boolean
+        Get
+            Return cancelex
+        End Get
         Set(ByVal value As Boolean)
             cancelex = value
         End Set
@@ -14,7 +17,10 @@ Public Class ProgressEventArgs
 
     Private interruptex As Boolean
 
-    Public WriteOnly Property Interrupt() As Boolean
+    Public Property Interrupt() As Boolean
+        Get
+            Return interruptex
+        End Get
         Set(ByVal value As Boolean)
             interruptex = value
         End Set
@@ -22,7 +28,10 @@ Public Class ProgressEventArgs
 
     Private stepex As Single = 0
 
-    Public WriteOnly Property [Step]() As Single
+    Public Property [Step]() As Single
+        Get
+            Return stepex
+        End Get
         Set(ByVal value As Single)
             stepex = value
         End Set
@@ -30,7 +39,10 @@ Public Class ProgressEventArgs
 
     Private tagex As Object
 
-    Public WriteOnly Property Tag() As Object
+    Public Property Tag() As Object
+        Get
+            Return tagex
+        End Get
         Set(ByVal value As Object)
             tagex = value
         End Set
@@ -38,7 +50,10 @@ Public Class ProgressEventArgs
 
     Private textex As String
 
-    Public WriteOnly Property Text() As String
+    Public Property Text() As String
+        Get
+            Return textex
+        End Get
         Set(ByVal value As String)
             textex = value
         End Set
@@ -46,7 +61,10 @@ Public Class ProgressEventArgs
 
     Private totalex As Single
 
-    Public WriteOnly Property Total() As Single
+    Public Property Total() As Single
+        Get
+            Return totalex
+        End Get
         Set(ByVal value As Single)
             totalex = value
         End Set

@@ -15,7 +15,10 @@ Public Class PropertyDTO
     ''' initializers, so a deserialized instance keeps its stored id.
     ''' </summary>
     Private m_uniqueId As String = Guid.NewGuid().ToString()
-    Public WriteOnly Property UniqueId() As String
+    Public Property UniqueId() As String
+        Get
+            Return m_uniqueId
+        End Get
         Set(ByVal value As String)
             m_uniqueId = value
         End Set
@@ -25,28 +28,40 @@ Public Class PropertyDTO
     ''' -1 until a UID is assigned.
     ''' </summary>
     Private m_UID As Integer = -1
-    Public WriteOnly Property UID() As Integer
+    Public Property UID() As Integer
+        Get
+            Return m_UID
+        End Get
         Set(ByVal value As Integer)
             m_UID = value
         End Set
     End Property
 
     Private m_property As PropertyTypes = PropertyTypes.Unknow
-    Public WriteOnly Property [Property]() As PropertyTypes
+    Public Property [Property]() As PropertyTypes
+        Get
+            Return m_property
+        End Get
         Set(ByVal value As PropertyTypes)
             m_property = value
         End Set
     End Property
 
     Private m_label As Int32
-    Public WriteOnly Property Label() As Int32
+    Public Property Label() As Int32
+        Get
+            Return m_label
+        End Get
         Set(ByVal value As Int32)
             m_label = value
         End Set
     End Property
 
     Private m_labelKey As String = String.Empty
-    Public WriteOnly Property LabelKey() As String
+    Public Property LabelKey() As String
+        Get
+            Return m_labelKey
+        End Get
         Set(ByVal value As String)
             m_labelKey = value
         End Set
@@ -57,7 +72,10 @@ Public Class PropertyDTO
     ''' serialize.
     ''' </summary>
     Private m_value As Object
-    Public WriteOnly Property Value() As Object
+    Public Property Value() As Object
+        Get
+            Return m_value
+        End Get
         Set(ByVal value As Object)
             m_value = value
         End Set

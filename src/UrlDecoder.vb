@@ -51,4 +51,38 @@ Partial Public Class UrlDecoder
         End Get
     End Property
 
+    ''' <summary>
+    ''' The decoded value of key, or an empty string when the url holds no such key.
+    ''' </summary>
+    Public Function GetValue(ByVal key As String) As String
+        If colKeys.Contains(key) Then
+            Return colKeys(key)
+        End If
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' A url that starts with IDENTIFICATION_MARK is kept in Url and the key=value pairs after the
+    ''' mark, joined by '&amp;', are kept by key with their values url-decoded. Any other url is
+    ''' not decoded.
+    ''' </summary>
+    Private Sub DecodeUrl(ByVal url As String)
+        colKeys = New Collection()
+        m_strKey = New String() {}
+        If url Is Nothing OrElse Not url.StartsWith(IDENTIFICATION_MARK, StringComparison.OrdinalIgnoreCase) Then
+            Exit Sub
+        End If
+        m_strUrl = url
+        Dim keys As New List(Of String)()
+        For Each pair As String In url.Substring(IDENTIFICATION_MARK.Length).TrimStart("/"c).Split("&"c)
+            Dim index As Integer = pair.IndexOf("="c)
+            Dim key As String = Left(pair, Math.Max(index, 0))
+            If key.Length > 0 AndAlso Not colKeys.Contains(key) Then
+                keys.Add(key)
+                colKeys.Add(Net.WebUtility.UrlDecode(pair.Substring(index + 1)), key)
+            End If
+        Next
+        m_strKey = keys.ToArray()
+    End Sub
+
 End Class

@@ -1,7 +1,6 @@
 ''' <summary>
 ''' Progress data for one video download. The URL, path, name and Length are fixed at
-''' construction. ReceiveLength, Speed and Cancel can be set from outside but not read back
-''' through this class.
+''' construction. ReceiveLength, Speed and Cancel can also be set from outside.
 ''' </summary>
 Public Class VideoDownLoadEventArgs
     Private m_RequestUrl As String = ""
@@ -36,13 +35,19 @@ Public Class VideoDownLoadEventArgs
         End Get
     End Property
 
-    Public WriteOnly Property ReceiveLength() As Long
+    Public Property ReceiveLength() As Long
+        Get
+            Return m_ReceiveLength
+        End Get
         Set(value As Long)
             m_ReceiveLength = value
         End Set
     End Property
 
-    Public WriteOnly Property Speed() As Long
+    Public Property Speed() As Long
+        Get
+            Return m_Speed
+        End Get
         Set(value As Long)
             m_Speed = value
         End Set
@@ -51,7 +56,10 @@ Public Class VideoDownLoadEventArgs
     ''' <summary>
     ''' Starts as False, and only a handler can change it.
     ''' </summary>
-    Public WriteOnly Property Cancel() As Boolean
+    Public Property Cancel() As Boolean
+        Get
+            Return m_Cancel
+        End Get
         Set(value As Boolean)
             m_Cancel = value
         End Set

@@ -8,4 +8,9 @@ Partial Public Class WshShortcut
     Private gComIWshShell3 As Object = CreateObject("WScript.Shell")
     Private Shared KeysConverter As New System.Windows.Forms.KeysConverter() 'For Hotkeys
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+        gComIWshShortcut = Nothing
+        gComIWshShell3 = Nothing
+    End Sub
+
 End Class

@@ -34,4 +34,20 @@ Partial Public Class plistDocument
         Load([file])
     End Sub
 
+    ''' <summary>
+    ''' Reads the file. Title is the opening tag of the plist element, InnerXML the text inside
+    ''' that element and DocumentElement its root element.
+    ''' </summary>
+    Public Sub Load(ByVal [file] As String)
+        Dim plist As String = IO.File.ReadAllText([file])
+        Dim seek As New plistSeek(plist)
+        Do
+            m_Title = seek.GetElement
+        Loop Until m_Title.Length = 0 OrElse m_Title.ToLower().StartsWith("<plist")
+        Dim innerStart As Integer = seek.SeekPosition
+        Dim innerEnd As Integer = InStrRev(plist, "</plist>", -1, CompareMethod.Text)
+        m_InnerXML = Mid(plist, innerStart + 1, innerEnd - innerStart - 1)
+        m_DocumentElement = New plistNode(m_InnerXML)
+    End Sub
+
 End Class

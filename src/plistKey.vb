@@ -1,17 +1,23 @@
 ''' <summary>
-''' Both properties are write-only and default to empty strings.
+''' Both properties default to empty strings.
 ''' </summary>
 Public Class plistKey
     Private m_Name As String = ""
     Private m_Value As String = ""
 
-    Public WriteOnly Property Name() As String
+    Public Property Name() As String
+        Get
+            Return m_Name
+        End Get
         Set(value As String)
             m_Name = value
         End Set
     End Property
 
-    Public WriteOnly Property Value() As String
+    Public Property Value() As String
+        Get
+            Return m_Value
+        End Get
         Set(value As String)
             m_Value = value
         End Set

@@ -37,9 +37,9 @@ Public Class plistNode
             '单个元素
             FinishSeekPosisiton = StartSeekPosition
         ElseIf seek.GetNextElement.ToLower().StartsWith(("</" & m_Name.TrimStart("<"c)).ToLower()) Then
-            ' The next tag closes this one, so this is a leaf, and the inner text ends where
-            ' the first "</" starts.
-            FinishSeekPosisiton = InStr(plist, "</")
+            ' The next tag closes this one, so this is a leaf, and the inner text ends just
+            ' before the first "</".
+            FinishSeekPosisiton = InStr(plist, "</") - 1
         Else
             Dim elm_part As String
             Dim elm_start As Integer
@@ -71,7 +71,7 @@ Public Class plistNode
                 elm_end = seek.SeekPosition
                 '获取完整元素
                 If elm_end < plist.Length Then
-                    Dim cn As New plistNode(Mid(plist, elm_start, elm_end - elm_start))
+                    Dim cn As New plistNode(Mid(plist, elm_start + 1, elm_end - elm_start))
                     m_ChildNodes.Add(cn)
                     If Not m_HasChildNodes Then
                         m_HasChildNodes = True
@@ -104,10 +104,12 @@ Public Class plistNode
             ' tag, e.g. "</dict>".
             FinishSeekPosisiton = seek.SeekPosition
         End If
-        m_InnerXML = Mid(plist, StartSeekPosition, FinishSeekPosisiton - StartSeekPosition)
+        m_InnerXML = Mid(plist, StartSeekPosition + 1, FinishSeekPosisiton - StartSeekPosition)
         '获取完整XML
         StartSeekPosition = InStrRev(plist, m_Name, StartSeekPosition) - 1
-        FinishSeekPosisiton = InStr(FinishSeekPosisiton, plist, m_Name) + m_Name.Length + 1
+        ' A self-closing element has no closing tag to find, so it ends at its own '>'.
+        FinishSeekPosisiton = InStr(FinishSeekPosisiton, plist, m_Name)
+        FinishSeekPosisiton = If(FinishSeekPosisiton = 0, seek.SeekPosition, FinishSeekPosisiton + m_Name.Length) + 1
         If StartSeekPosition > -1 AndAlso FinishSeekPosisiton > StartSeekPosition Then
             m_FullXML = Mid(plist, StartSeekPosition, FinishSeekPosisiton - StartSeekPosition)
         End If

@@ -15,7 +15,7 @@ Public Class plistSeek
             ' This property moves the cursor, so every read consumes a tag, even a debugger
             ' watch.
             Dim ElementStart = InStr(m_SeekPosition + 1, m_Memo, "<")
-            Dim ElementEnd = InStr(ElementStart, m_Memo, ">")
+            Dim ElementEnd = If(ElementStart < 1, 0, InStr(ElementStart, m_Memo, ">"))
             m_SeekPosition = ElementEnd
             If ElementStart < 1 OrElse ElementEnd < 1 Then
                 Return ""
@@ -31,7 +31,7 @@ Public Class plistSeek
         Get
             Dim SeekPosition_Next = m_SeekPosition
             Dim ElementStart = InStr(SeekPosition_Next + 1, m_Memo, "<")
-            Dim ElementEnd = InStr(ElementStart, m_Memo, ">")
+            Dim ElementEnd = If(ElementStart < 1, 0, InStr(ElementStart, m_Memo, ">"))
             If ElementStart < 1 OrElse ElementEnd < 1 Then
                 Return ""
             End If

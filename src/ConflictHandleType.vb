@@ -1,0 +1,6 @@
+''' <summary>
+''' How a contact conflict is resolved; DataConflictEventArgs.HandleType holds it.
+''' </summary>
+Public Enum ConflictHandleType
+    SkipOne
+End Enum
