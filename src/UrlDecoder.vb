@@ -76,8 +76,9 @@ Partial Public Class UrlDecoder
         Dim keys As New List(Of String)()
         For Each pair As String In url.Substring(IDENTIFICATION_MARK.Length).TrimStart("/"c).Split("&"c)
             Dim index As Integer = pair.IndexOf("="c)
-            Dim key As String = Left(pair, Math.Max(index, 0))
-            If key.Length > 0 AndAlso Not colKeys.Contains(key) Then
+            If index < 1 Then Continue For
+            Dim key As String = pair.Substring(0, index)
+            If Not colKeys.Contains(key) Then
                 keys.Add(key)
                 colKeys.Add(Net.WebUtility.UrlDecode(pair.Substring(index + 1)), key)
             End If

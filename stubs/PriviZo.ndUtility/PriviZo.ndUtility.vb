@@ -34,7 +34,7 @@ Public Class AppSys
 End Class
 
 ''' <summary>
-''' Addresses the connection checks use. A caller may point them at its own server.
+''' The address the connection checks use. A caller may point it at its own server.
 ''' </summary>
 Public Module Settings
     ''' <summary>
