@@ -24,6 +24,7 @@ Public Class Http
             request.Timeout = 1000 * 5
             Try
                 Dim response As HttpWebResponse = CType(request.GetResponse, HttpWebResponse)
+                response.Close()
                 Return True
             Catch ex As Exception
                 Return False

@@ -22,8 +22,9 @@ Public Class plistNode
         Dim temp_keyarea As Boolean
 
         Dim seek As New plistSeek(plist)
-        ' Strips < > / from both ends, e.g. "<dict>" gives "dict" and "<true/>" gives "true".
-        m_Name = seek.GetElement.Trim("<"c, ">"c, "/"c)
+        ' Strips < > / from both ends and drops any attributes, e.g. "<dict>" gives "dict",
+        ' "<true/>" gives "true" and "<plist version=""1.0"">" gives "plist".
+        m_Name = seek.GetElement.Trim("<"c, ">"c, "/"c).Split()(0)
         '获取inner位置
         Dim StartSeekPosition As Integer = seek.SeekPosition
         Dim FinishSeekPosisiton As Integer = 0
@@ -64,7 +65,7 @@ Public Class plistNode
                         elm_loop = 0
                     ElseIf elm_n.ToLower() = elm_part.ToLower() Then
                         elm_loop += 1
-                    ElseIf elm_n.ToLower() = ("</" & elm_part.TrimStart("<"c)).ToLower() Then
+                    ElseIf elm_n.ToLower() = ("</" & elm_part.Trim("<"c, ">"c).Split()(0) & ">").ToLower() Then
                         elm_loop -= 1
                     End If
                 Loop While elm_loop <> 0 AndAlso seek.GetNextElement.Length <> 0

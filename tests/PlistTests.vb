@@ -51,6 +51,12 @@ Public Class PlistTests
         Assert.Equal("<dict><key>B</key><true/></dict>", nested.ChildNodes(1).FullXML)
         Assert.Equal("B=True", nested.ChildNodes(1).Keys.Select(Function(k) k.Name & "=" & k.Value).Single())
         Assert.Equal({"C=c"}, nested.Keys.Select(Function(k) k.Name & "=" & k.Value).ToArray())
+
+        Dim withAttributes As New plistNode("<plist version=""1.0""><dict><key>A</key><string xml:space=""preserve"">a</string></dict></plist>")
+        Assert.Equal("plist", withAttributes.Name)
+        Assert.Equal("<dict><key>A</key><string xml:space=""preserve"">a</string></dict>", withAttributes.InnerXML)
+        Assert.Equal("<plist version=""1.0"">" & withAttributes.InnerXML & "</plist>", withAttributes.FullXML)
+        Assert.Equal("A=a", withAttributes.ChildNodes.Single().Keys.Select(Function(k) k.Name & "=" & k.Value).Single())
     End Sub
 
     <Fact>
