@@ -12,7 +12,7 @@ Public Class ConnectionTests
         index_x2_test_url = "http://127.0.0.1:" & CType(listener.LocalEndpoint, IPEndPoint).Port & "/"
         Dim requestLines As New Concurrent.ConcurrentQueue(Of String)()
         Dim clients As New Concurrent.ConcurrentBag(Of TcpClient)()
-        Dim server = Threading.Tasks.Task.Run(
+        Threading.Tasks.Task.Run(
             Sub()
                 Do
                     Dim client As TcpClient = listener.AcceptTcpClient()
