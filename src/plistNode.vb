@@ -27,7 +27,7 @@ Public Class plistNode
         m_Name = seek.GetElement.Trim("<"c, ">"c, "/"c).Split()(0)
         '获取inner位置
         Dim StartSeekPosition As Integer = seek.SeekPosition
-        Dim FinishSeekPosisiton As Integer = 0
+        Dim FinishSeekPosition As Integer = 0
         temp_key = Nothing
         temp_keyarea = False
         m_HasChildNodes = False
@@ -36,39 +36,39 @@ Public Class plistNode
         ' No further tag: a lone element with empty inner text.
         If seek.GetNextElement.Length = 0 Then
             '单个元素
-            FinishSeekPosisiton = StartSeekPosition
+            FinishSeekPosition = StartSeekPosition
         ElseIf seek.GetNextElement.ToLower().StartsWith(("</" & m_Name.TrimStart("<"c)).ToLower()) Then
             ' The next tag closes this one, so this is a leaf, and the inner text ends just
             ' before the first "</".
-            FinishSeekPosisiton = InStr(plist, "</") - 1
+            FinishSeekPosition = InStr(plist, "</") - 1
         Else
-            Dim elm_part As String
+            Dim elm_first As String
             Dim elm_start As Integer
-            Dim elm_loop As Integer
+            Dim elm_depth As Integer
             Dim elm_end As Integer
-            Dim elm_n As String
+            Dim elm_tag As String
             ' Each pass cuts out one complete child element and parses it recursively.
             Do
-                elm_part = ""
-                elm_loop = 0
+                elm_first = ""
+                elm_depth = 0
                 elm_start = seek.SeekPosition
                 elm_end = 0
                 '获取元素
                 Do
-                    elm_n = seek.GetElement
+                    elm_tag = seek.GetElement
 
                     ' The first tag read becomes the reference. It matches itself on the same
                     ' pass, so depth starts at 1, unless it is self-closing. Nested children
                     ' whose tag text matches it raise the depth, so they don't end it early.
-                    If elm_part.Length = 0 Then elm_part = elm_n
-                    If elm_part.ToLower().EndsWith("/>") Then
-                        elm_loop = 0
-                    ElseIf elm_n.ToLower() = elm_part.ToLower() Then
-                        elm_loop += 1
-                    ElseIf elm_n.ToLower() = ("</" & elm_part.Trim("<"c, ">"c).Split()(0) & ">").ToLower() Then
-                        elm_loop -= 1
+                    If elm_first.Length = 0 Then elm_first = elm_tag
+                    If elm_first.ToLower().EndsWith("/>") Then
+                        elm_depth = 0
+                    ElseIf elm_tag.ToLower() = elm_first.ToLower() Then
+                        elm_depth += 1
+                    ElseIf elm_tag.ToLower() = ("</" & elm_first.Trim("<"c, ">"c).Split()(0) & ">").ToLower() Then
+                        elm_depth -= 1
                     End If
-                Loop While elm_loop <> 0 AndAlso seek.GetNextElement.Length <> 0
+                Loop While elm_depth <> 0 AndAlso seek.GetNextElement.Length <> 0
                 elm_end = seek.SeekPosition
                 '获取完整元素
                 If elm_end < plist.Length Then
@@ -103,16 +103,16 @@ Public Class plistNode
 
             ' Stops at the end of the fragment or when the next tag is this node's closing
             ' tag, e.g. "</dict>".
-            FinishSeekPosisiton = seek.SeekPosition
+            FinishSeekPosition = seek.SeekPosition
         End If
-        m_InnerXML = Mid(plist, StartSeekPosition + 1, FinishSeekPosisiton - StartSeekPosition)
+        m_InnerXML = Mid(plist, StartSeekPosition + 1, FinishSeekPosition - StartSeekPosition)
         '获取完整XML
         StartSeekPosition = InStrRev(plist, m_Name, StartSeekPosition) - 1
         ' A self-closing element has no closing tag to find, so it ends at its own '>'.
-        FinishSeekPosisiton = InStr(FinishSeekPosisiton, plist, m_Name)
-        FinishSeekPosisiton = If(FinishSeekPosisiton = 0, seek.SeekPosition, FinishSeekPosisiton + m_Name.Length) + 1
-        If StartSeekPosition > -1 AndAlso FinishSeekPosisiton > StartSeekPosition Then
-            m_FullXML = Mid(plist, StartSeekPosition, FinishSeekPosisiton - StartSeekPosition)
+        FinishSeekPosition = InStr(FinishSeekPosition, plist, m_Name)
+        FinishSeekPosition = If(FinishSeekPosition = 0, seek.SeekPosition, FinishSeekPosition + m_Name.Length) + 1
+        If StartSeekPosition > -1 AndAlso FinishSeekPosition > StartSeekPosition Then
+            m_FullXML = Mid(plist, StartSeekPosition, FinishSeekPosition - StartSeekPosition)
         End If
     End Sub
 
