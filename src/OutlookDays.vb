@@ -17,8 +17,7 @@ Public Structure OutlookDays
     ''' </summary>
     Public ReadOnly Property IsNullOfDays() As Boolean
         Get
-            Dim result As Boolean = Not (Sunday Or Monday Or Tuesday Or Wednesday Or Thursday Or Friday Or Saturday Or MonthlyByDay)
-            Return result
+            Return Not (Sunday Or Monday Or Tuesday Or Wednesday Or Thursday Or Friday Or Saturday Or MonthlyByDay)
         End Get
     End Property
 

@@ -29,8 +29,7 @@ Public Class plistSeek
     ''' </summary>
     Public ReadOnly Property GetNextElement() As String
         Get
-            Dim SeekPosition_Next = m_SeekPosition
-            Dim ElementStart = InStr(SeekPosition_Next + 1, m_Memo, "<")
+            Dim ElementStart = InStr(m_SeekPosition + 1, m_Memo, "<")
             Dim ElementEnd = If(ElementStart < 1, 0, InStr(ElementStart, m_Memo, ">"))
             If ElementStart < 1 OrElse ElementEnd < 1 Then
                 Return ""
