@@ -29,11 +29,11 @@ Public Module Folder
     ''' </summary>
     Public ReadOnly Property TempFolder() As String
         Get
-            Dim m_TempFolder As String = PathEx.Combine(Folder.DataFolder, "temp\")
-            If Directory.Exists(m_TempFolder) = False Then
-                Directory.CreateDirectory(m_TempFolder)
+            Dim folderPath As String = PathEx.Combine(Folder.DataFolder, "temp\")
+            If Directory.Exists(folderPath) = False Then
+                Directory.CreateDirectory(folderPath)
             End If
-            Return m_TempFolder
+            Return folderPath
         End Get
     End Property
 
@@ -42,11 +42,11 @@ Public Module Folder
     ''' </summary>
     Public ReadOnly Property ImeiTempFolder() As String
         Get
-            Dim m_ImeiTempFolder As String = PathEx.Combine(Folder.TempFolder, "imei\")
-            If Directory.Exists(m_ImeiTempFolder) = False Then
-                Directory.CreateDirectory(m_ImeiTempFolder)
+            Dim folderPath As String = PathEx.Combine(Folder.TempFolder, "imei\")
+            If Directory.Exists(folderPath) = False Then
+                Directory.CreateDirectory(folderPath)
             End If
-            Return m_ImeiTempFolder
+            Return folderPath
         End Get
     End Property
 
