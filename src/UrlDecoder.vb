@@ -68,22 +68,18 @@ Partial Public Class UrlDecoder
     ''' </summary>
     Private Sub DecodeUrl(ByVal url As String)
         colKeys = New Collection()
-        m_strKey = New String() {}
         If url Is Nothing OrElse Not url.StartsWith(IDENTIFICATION_MARK, StringComparison.OrdinalIgnoreCase) Then
             Exit Sub
         End If
         m_strUrl = url
-        Dim keys As New List(Of String)()
         For Each pair As String In url.Substring(IDENTIFICATION_MARK.Length).TrimStart("/"c).Split("&"c)
             Dim index As Integer = pair.IndexOf("="c)
             If index < 1 Then Continue For
             Dim key As String = pair.Substring(0, index)
             If Not colKeys.Contains(key) Then
-                keys.Add(key)
                 colKeys.Add(Net.WebUtility.UrlDecode(pair.Substring(index + 1)), key)
             End If
         Next
-        m_strKey = keys.ToArray()
     End Sub
 
 End Class
